@@ -9,6 +9,7 @@ Imports Telerik.Web.UI
 Namespace ASP
 Partial Public Class admin_passwords_bulkpasswordresets_aspx
     Inherits Global.admin_passwords_bulkpasswordresets
+    Implements System.Web.SessionState.IRequiresSessionState
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control169() As GridTemplateColumn
@@ -383,5 +384,611 @@ Partial Public Class admin_passwords_bulkpasswordresets_aspx
         Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 45269, 92, True})
         Return literal
     End Function
+    ' Page_Load is wired with Handles, as the markup sets AutoEventWireup="false".
+    Protected Overrides ReadOnly Property SupportAutoEvents As Boolean
+        Get
+            Return False
+        End Get
+    End Property
+
+    ' Page Inspector's trace data; it is only collected when Visual Studio's Page Inspector is
+    ' attached, which it never is here.
+    Private Sub __PageInspector_SetTraceData(ByVal ParamArray parameters As Object())
+    End Sub
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control2() As LiteralControl
+        Return New LiteralControl("<!DOCTYPE html>" & vbCrLf & "<html>" & vbCrLf)
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControlHead1() As HtmlHead
+        Dim head As New HtmlHead("head")
+        Head1 = head
+        head.ID = "Head1"
+        Dim parser As IParserAccessor = head
+        parser.AddParsedSubObject(New LiteralControl("<title>Bulk Password Resets</title>"))
+        Dim literal As New Literal()
+        litHead = literal
+        literal.ID = "litHead"
+        parser.AddParsedSubObject(literal)
+        Dim block As New RadCodeBlock()
+        RadCodeBlock1 = block
+        block.ID = "RadCodeBlock1"
+        CType(block, IParserAccessor).AddParsedSubObject(__BuildControl__control3())
+        parser.AddParsedSubObject(block)
+        Return head
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control3() As LiteralControl
+        Return New LiteralControl(vbCrLf & "<script type=""text/javascript"">" & vbCrLf &
+            "function displayPopupMessage(message) { alert(message); }" & vbCrLf &
+            "function QueueEmptied() { displayPopupMessage('All queued password resets have been deleted.'); }" & vbCrLf &
+            "function confirmDeleteAllQueued() { return confirm('Delete all queued password resets?'); }" & vbCrLf &
+            "function RefreshGrid() { document.getElementById('SearchLoadingImage2').style.display = ''; }" & vbCrLf &
+            "function GridActionsIndexChanging(sender) { return sender.value != 'Grid Layout Actions...'; }" & vbCrLf &
+            "document.addEventListener('change', function (e) {" & vbCrLf &
+            "    if (e.target.className != 'rgSelect') return;" & vbCrLf &
+            "    var ids = '', boxes = document.querySelectorAll('#RadGrid1 input.rgSelect:checked');" & vbCrLf &
+            "    for (var i = 0; i < boxes.length; i++) ids += boxes[i].value + ',';" & vbCrLf &
+            "    document.getElementById('SelectedIDs').value = ids;" & vbCrLf &
+            "    document.getElementById('SelectedRecordCount').innerHTML = boxes.length;" & vbCrLf &
+            "});" & vbCrLf & "</script>" & vbCrLf)
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control8() As LiteralControl
+        Return New LiteralControl(vbCrLf & "<body>" & vbCrLf)
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control9() As LiteralControl
+        Return New LiteralControl(vbCrLf & "    ")
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControlRadScriptManager1() As RadScriptManager
+        Dim manager As New RadScriptManager()
+        RadScriptManager1 = manager
+        manager.ID = "RadScriptManager1"
+        Return manager
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control10() As LiteralControl
+        Return New LiteralControl(vbCrLf & "    ")
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControlRadAjaxManager1() As RadAjaxManager
+        Dim manager As New RadAjaxManager()
+        RadAjaxManager1 = manager
+        manager.ID = "RadAjaxManager1"
+        Return manager
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control24() As LiteralControl
+        Return New LiteralControl(vbCrLf & "    ")
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control25() As LiteralControl
+        Return New LiteralControl(vbCrLf & "        <div>" & vbCrLf & "            ")
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildImage(ByVal id As String, ByVal url As String, ByVal hidden As Boolean) As Image
+        Dim image As New Image()
+        image.ID = id
+        image.ImageUrl = url
+        If hidden Then image.Style("display") = "none"
+        Return image
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControlImage2() As Image
+        Image2 = __BuildImage("Image2", "/images/bulk-reset-16.png", False)
+        Return Image2
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control26() As LiteralControl
+        Return New LiteralControl(" <b>Bulk Password Resets</b>" & vbCrLf & "            <p>User Account: ")
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControlUserAccounts() As RadAutoCompleteBox
+        Dim box As New RadAutoCompleteBox()
+        UserAccounts = box
+        box.ID = "UserAccounts"
+        Return box
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control29() As LiteralControl
+        Return New LiteralControl(" Site Location: ")
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControlSites() As RadComboBox
+        Dim combo As New RadComboBox()
+        Sites = combo
+        combo.ID = "Sites"
+        Return combo
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control30() As LiteralControl
+        Return New LiteralControl(" ")
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildLinkButton(ByVal id As String, ByVal text As String, ByVal cssClass As String) As LinkButton
+        Dim button As New LinkButton()
+        button.ID = id
+        button.CssClass = cssClass
+        button.CausesValidation = False
+        CType(button, IParserAccessor).AddParsedSubObject(New LiteralControl(text))
+        Return button
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControlSearchButton() As LinkButton
+        SearchButton = __BuildLinkButton("SearchButton", "Search", "stLink")
+        Return SearchButton
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control32() As LiteralControl
+        Return New LiteralControl("</p>" & vbCrLf & "            ")
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildRadioButtonList(ByVal id As String, ByVal values As String(), ByVal texts As String()) As RadioButtonList
+        Dim list As New RadioButtonList()
+        list.ID = id
+        list.RepeatDirection = RepeatDirection.Horizontal
+        For i As Integer = 0 To values.Length - 1
+            list.Items.Add(New ListItem(texts(i), values(i)))
+        Next
+        list.Items(0).Selected = True
+        Return list
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControlUserOptions() As RadioButtonList
+        UserOptions = __BuildRadioButtonList("UserOptions", New String() {"NotUpdated", "All"}, New String() {"Passwords not updated since the user last accessed them", "All passwords the user has accessed"})
+        Return UserOptions
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control36() As LiteralControl
+        Return New LiteralControl(vbCrLf & "            ")
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControlSearchLoadingImage() As Image
+        SearchLoadingImage = __BuildImage("SearchLoadingImage", "/images/loading-16.png", True)
+        Return SearchLoadingImage
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control37() As LiteralControl
+        Return New LiteralControl(vbCrLf & "            ")
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControlResetOptions() As RadioButtonList
+        ResetOptions = __BuildRadioButtonList("ResetOptions", New String() {"True", "False"}, New String() {"Passwords enabled for resets", "Passwords not enabled for resets"})
+        Return ResetOptions
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control41() As LiteralControl
+        Return New LiteralControl(vbCrLf & "            <p>Reset at: ")
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControlRadDatePicker1() As RadDateTimePicker
+        Dim picker As New RadDateTimePicker()
+        RadDatePicker1 = picker
+        picker.ID = "RadDatePicker1"
+        Return picker
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control43() As LiteralControl
+        Return New LiteralControl(" ")
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControlNowButton() As LinkButton
+        NowButton = __BuildLinkButton("NowButton", "Now", "stLink")
+        Return NowButton
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control45() As LiteralControl
+        Return New LiteralControl("</p>" & vbCrLf & "            <p>Selected Records: ")
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControlSelectedRecordCount() As Label
+        Dim label As New Label()
+        SelectedRecordCount = label
+        label.ID = "SelectedRecordCount"
+        label.Text = "0"
+        Return label
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control46() As LiteralControl
+        Return New LiteralControl(" ")
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControlAddSelectedRecordsButton() As LinkButton
+        AddSelectedRecordsButton = __BuildLinkButton("AddSelectedRecordsButton", "Add Selected Records to Queue", "stLink2")
+        Return AddSelectedRecordsButton
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control48() As LiteralControl
+        Return New LiteralControl(" | ")
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControlTotalRecordsLabel() As Label
+        Dim label As New Label()
+        TotalRecordsLabel = label
+        label.ID = "TotalRecordsLabel"
+        Return label
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control49() As LiteralControl
+        Return New LiteralControl(" ")
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControlAddAllRecordsButton() As LinkButton
+        AddAllRecordsButton = __BuildLinkButton("AddAllRecordsButton", "Add All Records to Queue", "stLink2")
+        Return AddAllRecordsButton
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control51() As LiteralControl
+        Return New LiteralControl(" ")
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControlSearchLoadingImage2() As Image
+        SearchLoadingImage2 = __BuildImage("SearchLoadingImage2", "/images/loading-16.png", True)
+        Return SearchLoadingImage2
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control52() As LiteralControl
+        Return New LiteralControl("</p>" & vbCrLf & "            ")
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControlImage3() As Image
+        Image3 = __BuildImage("Image3", "/images/bulk-reset-16.png", False)
+        Return Image3
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control53() As LiteralControl
+        Return New LiteralControl(" <b>Search Results</b>" & vbCrLf & "            ")
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControlPasswordsPanel() As RadAjaxPanel
+        Dim panel As New RadAjaxPanel()
+        PasswordsPanel = panel
+        panel.ID = "PasswordsPanel"
+        CType(panel, IParserAccessor).AddParsedSubObject(__BuildControlRadGrid1())
+        Return panel
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildBoundColumn(ByVal column As GridBoundColumn, ByVal field As String, ByVal header As String) As GridBoundColumn
+        column.DataField = field
+        column.UniqueName = field
+        column.HeaderText = header
+        Return column
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControlRadGrid1() As RadGrid
+        Dim grid As New RadGrid()
+        RadGrid1 = grid
+        grid.ID = "RadGrid1"
+        grid.AllowPaging = True
+        grid.PageSize = 10
+        grid.AutoGenerateColumns = False
+        grid.MasterTableView.DataKeyNames = New String() {"PasswordID"}
+        grid.MasterTableView.ClientDataKeyNames = New String() {"PasswordID"}
+        Dim selectColumn As New GridClientSelectColumn()
+        selectColumn.UniqueName = "ClientSelectColumn"
+        grid.Columns.Add(selectColumn)
+        grid.Columns.Add(__BuildBoundColumn(New GridBoundColumn(), "Title", "Title"))
+        grid.Columns.Add(__BuildBoundColumn(New GridBoundColumn(), "UserName", "User Name"))
+        grid.Columns.Add(__BuildBoundColumn(New GridBoundColumn(), "PasswordList", "Password List"))
+        grid.Columns.Add(__BuildBoundColumn(New GridBoundColumn(), "HostName", "Host Name"))
+        grid.Columns.Add(__BuildBoundColumn(New GridBoundColumn(), "SiteLocation", "Site Location"))
+        grid.Columns.Add(__BuildBoundColumn(New GridDateTimeColumn(), "LastUpdated", "Last Updated"))
+        Return grid
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control114() As LiteralControl
+        Return New LiteralControl(vbCrLf & "            <p>")
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControlExportButton() As LinkButton
+        ExportButton = __BuildLinkButton("ExportButton", "Export to CSV", "stLink")
+        Return ExportButton
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control116() As LiteralControl
+        Return New LiteralControl(" | ")
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControlGridActions() As HtmlGenericControl
+        Dim div As New HtmlGenericControl("div")
+        GridActions = div
+        div.ID = "GridActions"
+        CType(div, IAttributeAccessor).SetAttribute("style", "display: inline;")
+        Dim combo As New RadComboBox()
+        GridActionsComboBox1 = combo
+        combo.ID = "GridActionsComboBox1"
+        combo.AutoPostBack = True
+        combo.OnClientSelectedIndexChanging = "GridActionsIndexChanging"
+        __BuildControl__control189(combo.Items)
+        CType(div, IParserAccessor).AddParsedSubObject(combo)
+        Return div
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control127() As LiteralControl
+        Return New LiteralControl("</p>" & vbCrLf & "            <p>")
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControlImage1() As Image
+        Image1 = __BuildImage("Image1", "/images/bulk-reset-16.png", False)
+        Return Image1
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control128() As LiteralControl
+        Return New LiteralControl(" <b>Queued Password Resets</b></p>" & vbCrLf & "            ")
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control131() As GridTemplateColumn
+        Dim column As New GridTemplateColumn()
+        column.ItemTemplate = New CompiledBindableTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control132), Nothing)
+        column.UniqueName = "Actions"
+        Return column
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Sub __BuildControl__control132(ByVal __ctrl As Control)
+        Dim menu As New RadContextMenu()
+        menu.ID = "RadMenu1"
+        menu.Items.Add(New RadMenuItem With {.Text = "Delete From Queue"})
+        AddHandler menu.ItemClick, AddressOf RadMenu1_ItemClick
+        AddHandler menu.DataBinding, AddressOf __DataBind__control133
+        Dim parser As IParserAccessor = __ctrl
+        parser.AddParsedSubObject(menu)
+    End Sub
+
+    Public Sub __DataBind__control133(ByVal sender As Object, ByVal e As EventArgs)
+        Dim target As RadContextMenu = CType(sender, RadContextMenu)
+        target.Items(0).Value = Convert.ToString(Me.Eval("PasswordID")) & "¿" & Convert.ToString(Me.Eval("ResetTaskQueueID"))
+    End Sub
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control140() As GridDateTimeColumn
+        Dim column As New GridDateTimeColumn()
+        column.DataField = "QueuedAt"
+        column.UniqueName = "QueuedAt"
+        column.HeaderText = "Queued At"
+        Return column
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Sub __BuildControl__control172(ByVal __ctrl As TableItemStyle)
+    End Sub
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control141() As GridTemplateColumn
+        Dim column As New GridTemplateColumn()
+        column.ItemTemplate = New CompiledBindableTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control142), Nothing)
+        column.DataField = "Title"
+        column.UniqueName = "Title"
+        column.HeaderText = "Title"
+        Return column
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Sub __BuildControl__control142(ByVal __ctrl As Control)
+        Dim literal As New DataBoundLiteralControl(1, 1)
+        literal.TemplateControl = Me
+        AddHandler literal.DataBinding, AddressOf __DataBind__control143
+        Dim parser As IParserAccessor = __ctrl
+        parser.AddParsedSubObject(literal)
+    End Sub
+
+    Public Sub __DataBind__control143(ByVal sender As Object, ByVal e As EventArgs)
+        Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
+        target.SetDataBoundString(0, Convert.ToString(System.Web.HttpUtility.HtmlEncode(Me.Eval("Title")), System.Globalization.CultureInfo.CurrentCulture))
+    End Sub
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control145() As GridTemplateColumn
+        Dim column As New GridTemplateColumn()
+        column.ItemTemplate = New CompiledBindableTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control146), Nothing)
+        column.DataField = "UserName"
+        column.UniqueName = "UserName"
+        column.HeaderText = "User Name"
+        Return column
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Sub __BuildControl__control146(ByVal __ctrl As Control)
+        Dim literal As New DataBoundLiteralControl(1, 1)
+        literal.TemplateControl = Me
+        AddHandler literal.DataBinding, AddressOf __DataBind__control147
+        Dim parser As IParserAccessor = __ctrl
+        parser.AddParsedSubObject(literal)
+    End Sub
+
+    Public Sub __DataBind__control147(ByVal sender As Object, ByVal e As EventArgs)
+        Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
+        target.SetDataBoundString(0, Convert.ToString(System.Web.HttpUtility.HtmlEncode(Me.Eval("UserName")), System.Globalization.CultureInfo.CurrentCulture))
+    End Sub
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control149() As GridTemplateColumn
+        Dim column As New GridTemplateColumn()
+        column.ItemTemplate = New CompiledBindableTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control150), Nothing)
+        column.DataField = "PasswordList"
+        column.UniqueName = "PasswordList"
+        column.HeaderText = "Password List"
+        Return column
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Sub __BuildControl__control150(ByVal __ctrl As Control)
+        Dim literal As New DataBoundLiteralControl(1, 1)
+        literal.TemplateControl = Me
+        AddHandler literal.DataBinding, AddressOf __DataBind__control151
+        Dim parser As IParserAccessor = __ctrl
+        parser.AddParsedSubObject(literal)
+    End Sub
+
+    Public Sub __DataBind__control151(ByVal sender As Object, ByVal e As EventArgs)
+        Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
+        target.SetDataBoundString(0, Convert.ToString(System.Web.HttpUtility.HtmlEncode(Me.Eval("PasswordList")), System.Globalization.CultureInfo.CurrentCulture))
+    End Sub
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control154() As GridTemplateColumn
+        Dim column As New GridTemplateColumn()
+        column.ItemTemplate = New CompiledBindableTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control155), Nothing)
+        column.DataField = "Description"
+        column.UniqueName = "Description"
+        column.HeaderText = "Description"
+        Return column
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Sub __BuildControl__control155(ByVal __ctrl As Control)
+        Dim literal As New DataBoundLiteralControl(1, 1)
+        literal.TemplateControl = Me
+        AddHandler literal.DataBinding, AddressOf __DataBind__control156
+        Dim parser As IParserAccessor = __ctrl
+        parser.AddParsedSubObject(literal)
+    End Sub
+
+    Public Sub __DataBind__control156(ByVal sender As Object, ByVal e As EventArgs)
+        Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
+        target.SetDataBoundString(0, Convert.ToString(System.Web.HttpUtility.HtmlEncode(Me.Eval("Description")), System.Globalization.CultureInfo.CurrentCulture))
+    End Sub
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control158() As GridTemplateColumn
+        Dim column As New GridTemplateColumn()
+        column.ItemTemplate = New CompiledBindableTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control159), Nothing)
+        column.DataField = "AccountType"
+        column.UniqueName = "AccountType"
+        column.HeaderText = "Account Type"
+        Return column
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Sub __BuildControl__control159(ByVal __ctrl As Control)
+        Dim literal As New DataBoundLiteralControl(1, 1)
+        literal.TemplateControl = Me
+        AddHandler literal.DataBinding, AddressOf __DataBind__control160
+        Dim parser As IParserAccessor = __ctrl
+        parser.AddParsedSubObject(literal)
+    End Sub
+
+    Public Sub __DataBind__control160(ByVal sender As Object, ByVal e As EventArgs)
+        Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
+        target.SetDataBoundString(0, Convert.ToString(System.Web.HttpUtility.HtmlEncode(Me.Eval("AccountType")), System.Globalization.CultureInfo.CurrentCulture))
+    End Sub
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control163() As GridTemplateColumn
+        Dim column As New GridTemplateColumn()
+        column.ItemTemplate = New CompiledBindableTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control164), Nothing)
+        column.DataField = "HostName"
+        column.UniqueName = "HostName"
+        column.HeaderText = "Host Name"
+        Return column
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Sub __BuildControl__control164(ByVal __ctrl As Control)
+        Dim literal As New DataBoundLiteralControl(1, 1)
+        literal.TemplateControl = Me
+        AddHandler literal.DataBinding, AddressOf __DataBind__control165
+        Dim parser As IParserAccessor = __ctrl
+        parser.AddParsedSubObject(literal)
+    End Sub
+
+    Public Sub __DataBind__control165(ByVal sender As Object, ByVal e As EventArgs)
+        Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
+        target.SetDataBoundString(0, Convert.ToString(System.Web.HttpUtility.HtmlEncode(Me.Eval("HostName")), System.Globalization.CultureInfo.CurrentCulture))
+    End Sub
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildControl__control166() As GridTemplateColumn
+        Dim column As New GridTemplateColumn()
+        column.ItemTemplate = New CompiledBindableTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control167), Nothing)
+        column.DataField = "LastUpdated"
+        column.UniqueName = "LastUpdated"
+        column.HeaderText = "Last Updated"
+        Return column
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Sub __BuildControl__control167(ByVal __ctrl As Control)
+        Dim literal As New DataBoundLiteralControl(1, 1)
+        literal.TemplateControl = Me
+        AddHandler literal.DataBinding, AddressOf __DataBind__control168
+        Dim parser As IParserAccessor = __ctrl
+        parser.AddParsedSubObject(literal)
+    End Sub
+
+    Public Sub __DataBind__control168(ByVal sender As Object, ByVal e As EventArgs)
+        Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
+        target.SetDataBoundString(0, Convert.ToString(System.Web.HttpUtility.HtmlEncode(Me.Eval("LastUpdated")), System.Globalization.CultureInfo.CurrentCulture))
+    End Sub
+
+    <DebuggerNonUserCode()>
+    Private Sub __BuildControl__control170(ByVal __ctrl As Control)
+        Dim literal As New DataBoundLiteralControl(1, 1)
+        literal.TemplateControl = Me
+        AddHandler literal.DataBinding, AddressOf __DataBind__control171
+        Dim parser As IParserAccessor = __ctrl
+        parser.AddParsedSubObject(literal)
+    End Sub
+
+    Public Sub __DataBind__control171(ByVal sender As Object, ByVal e As EventArgs)
+        Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
+        target.SetDataBoundString(0, Convert.ToString(System.Web.HttpUtility.HtmlEncode(Me.Eval("SiteLocation")), System.Globalization.CultureInfo.CurrentCulture))
+    End Sub
 End Class
 End Namespace
