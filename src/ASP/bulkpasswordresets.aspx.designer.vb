@@ -811,184 +811,61 @@ Partial Public Class admin_passwords_bulkpasswordresets_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control141() As GridTemplateColumn
-        Dim column As New GridTemplateColumn()
-        column.ItemTemplate = New CompiledBindableTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control142), Nothing)
-        column.DataField = "Title"
-        column.UniqueName = "Title"
-        column.HeaderText = "Title"
-        Return column
+        Return __BuildEvalColumn("Title", "Title")
     End Function
-
-    <DebuggerNonUserCode()>
-    Private Sub __BuildControl__control142(ByVal __ctrl As Control)
-        Dim literal As New DataBoundLiteralControl(1, 1)
-        literal.TemplateControl = Me
-        AddHandler literal.DataBinding, AddressOf __DataBind__control143
-        Dim parser As IParserAccessor = __ctrl
-        parser.AddParsedSubObject(literal)
-    End Sub
-
-    Public Sub __DataBind__control143(ByVal sender As Object, ByVal e As EventArgs)
-        Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-        target.SetDataBoundString(0, Convert.ToString(System.Web.HttpUtility.HtmlEncode(Me.Eval("Title")), System.Globalization.CultureInfo.CurrentCulture))
-    End Sub
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control145() As GridTemplateColumn
-        Dim column As New GridTemplateColumn()
-        column.ItemTemplate = New CompiledBindableTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control146), Nothing)
-        column.DataField = "UserName"
-        column.UniqueName = "UserName"
-        column.HeaderText = "User Name"
-        Return column
+        Return __BuildEvalColumn("UserName", "User Name")
     End Function
-
-    <DebuggerNonUserCode()>
-    Private Sub __BuildControl__control146(ByVal __ctrl As Control)
-        Dim literal As New DataBoundLiteralControl(1, 1)
-        literal.TemplateControl = Me
-        AddHandler literal.DataBinding, AddressOf __DataBind__control147
-        Dim parser As IParserAccessor = __ctrl
-        parser.AddParsedSubObject(literal)
-    End Sub
-
-    Public Sub __DataBind__control147(ByVal sender As Object, ByVal e As EventArgs)
-        Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-        target.SetDataBoundString(0, Convert.ToString(System.Web.HttpUtility.HtmlEncode(Me.Eval("UserName")), System.Globalization.CultureInfo.CurrentCulture))
-    End Sub
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control149() As GridTemplateColumn
-        Dim column As New GridTemplateColumn()
-        column.ItemTemplate = New CompiledBindableTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control150), Nothing)
-        column.DataField = "PasswordList"
-        column.UniqueName = "PasswordList"
-        column.HeaderText = "Password List"
-        Return column
+        Return __BuildEvalColumn("PasswordList", "Password List")
     End Function
-
-    <DebuggerNonUserCode()>
-    Private Sub __BuildControl__control150(ByVal __ctrl As Control)
-        Dim literal As New DataBoundLiteralControl(1, 1)
-        literal.TemplateControl = Me
-        AddHandler literal.DataBinding, AddressOf __DataBind__control151
-        Dim parser As IParserAccessor = __ctrl
-        parser.AddParsedSubObject(literal)
-    End Sub
-
-    Public Sub __DataBind__control151(ByVal sender As Object, ByVal e As EventArgs)
-        Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-        target.SetDataBoundString(0, Convert.ToString(System.Web.HttpUtility.HtmlEncode(Me.Eval("PasswordList")), System.Globalization.CultureInfo.CurrentCulture))
-    End Sub
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control154() As GridTemplateColumn
-        Dim column As New GridTemplateColumn()
-        column.ItemTemplate = New CompiledBindableTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control155), Nothing)
-        column.DataField = "Description"
-        column.UniqueName = "Description"
-        column.HeaderText = "Description"
-        Return column
+        Return __BuildEvalColumn("Description", "Description")
     End Function
-
-    <DebuggerNonUserCode()>
-    Private Sub __BuildControl__control155(ByVal __ctrl As Control)
-        Dim literal As New DataBoundLiteralControl(1, 1)
-        literal.TemplateControl = Me
-        AddHandler literal.DataBinding, AddressOf __DataBind__control156
-        Dim parser As IParserAccessor = __ctrl
-        parser.AddParsedSubObject(literal)
-    End Sub
-
-    Public Sub __DataBind__control156(ByVal sender As Object, ByVal e As EventArgs)
-        Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-        target.SetDataBoundString(0, Convert.ToString(System.Web.HttpUtility.HtmlEncode(Me.Eval("Description")), System.Globalization.CultureInfo.CurrentCulture))
-    End Sub
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control158() As GridTemplateColumn
-        Dim column As New GridTemplateColumn()
-        column.ItemTemplate = New CompiledBindableTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control159), Nothing)
-        column.DataField = "AccountType"
-        column.UniqueName = "AccountType"
-        column.HeaderText = "Account Type"
-        Return column
+        Return __BuildEvalColumn("AccountType", "Account Type")
     End Function
-
-    <DebuggerNonUserCode()>
-    Private Sub __BuildControl__control159(ByVal __ctrl As Control)
-        Dim literal As New DataBoundLiteralControl(1, 1)
-        literal.TemplateControl = Me
-        AddHandler literal.DataBinding, AddressOf __DataBind__control160
-        Dim parser As IParserAccessor = __ctrl
-        parser.AddParsedSubObject(literal)
-    End Sub
-
-    Public Sub __DataBind__control160(ByVal sender As Object, ByVal e As EventArgs)
-        Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-        target.SetDataBoundString(0, Convert.ToString(System.Web.HttpUtility.HtmlEncode(Me.Eval("AccountType")), System.Globalization.CultureInfo.CurrentCulture))
-    End Sub
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control163() As GridTemplateColumn
-        Dim column As New GridTemplateColumn()
-        column.ItemTemplate = New CompiledBindableTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control164), Nothing)
-        column.DataField = "HostName"
-        column.UniqueName = "HostName"
-        column.HeaderText = "Host Name"
-        Return column
+        Return __BuildEvalColumn("HostName", "Host Name")
     End Function
-
-    <DebuggerNonUserCode()>
-    Private Sub __BuildControl__control164(ByVal __ctrl As Control)
-        Dim literal As New DataBoundLiteralControl(1, 1)
-        literal.TemplateControl = Me
-        AddHandler literal.DataBinding, AddressOf __DataBind__control165
-        Dim parser As IParserAccessor = __ctrl
-        parser.AddParsedSubObject(literal)
-    End Sub
-
-    Public Sub __DataBind__control165(ByVal sender As Object, ByVal e As EventArgs)
-        Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-        target.SetDataBoundString(0, Convert.ToString(System.Web.HttpUtility.HtmlEncode(Me.Eval("HostName")), System.Globalization.CultureInfo.CurrentCulture))
-    End Sub
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control166() As GridTemplateColumn
+        Return __BuildEvalColumn("LastUpdated", "Last Updated")
+    End Function
+
+    <DebuggerNonUserCode()>
+    Private Function __BuildEvalColumn(ByVal field As String, ByVal header As String) As GridTemplateColumn
         Dim column As New GridTemplateColumn()
-        column.ItemTemplate = New CompiledBindableTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control167), Nothing)
-        column.DataField = "LastUpdated"
-        column.UniqueName = "LastUpdated"
-        column.HeaderText = "Last Updated"
+        column.ItemTemplate = New CompiledBindableTemplateBuilder(New BuildTemplateMethod(Sub(__ctrl) __BuildEvalLiteral(__ctrl, field)), Nothing)
+        column.DataField = field
+        column.UniqueName = field
+        column.HeaderText = header
         Return column
     End Function
 
     <DebuggerNonUserCode()>
-    Private Sub __BuildControl__control167(ByVal __ctrl As Control)
+    Private Sub __BuildEvalLiteral(ByVal __ctrl As Control, ByVal field As String)
         Dim literal As New DataBoundLiteralControl(1, 1)
         literal.TemplateControl = Me
-        AddHandler literal.DataBinding, AddressOf __DataBind__control168
+        AddHandler literal.DataBinding, Sub(sender, e) literal.SetDataBoundString(0, Convert.ToString(System.Web.HttpUtility.HtmlEncode(Me.Eval(field)), System.Globalization.CultureInfo.CurrentCulture))
         Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(literal)
-    End Sub
-
-    Public Sub __DataBind__control168(ByVal sender As Object, ByVal e As EventArgs)
-        Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-        target.SetDataBoundString(0, Convert.ToString(System.Web.HttpUtility.HtmlEncode(Me.Eval("LastUpdated")), System.Globalization.CultureInfo.CurrentCulture))
     End Sub
 
     <DebuggerNonUserCode()>
     Private Sub __BuildControl__control170(ByVal __ctrl As Control)
-        Dim literal As New DataBoundLiteralControl(1, 1)
-        literal.TemplateControl = Me
-        AddHandler literal.DataBinding, AddressOf __DataBind__control171
-        Dim parser As IParserAccessor = __ctrl
-        parser.AddParsedSubObject(literal)
-    End Sub
-
-    Public Sub __DataBind__control171(ByVal sender As Object, ByVal e As EventArgs)
-        Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-        target.SetDataBoundString(0, Convert.ToString(System.Web.HttpUtility.HtmlEncode(Me.Eval("SiteLocation")), System.Globalization.CultureInfo.CurrentCulture))
+        __BuildEvalLiteral(__ctrl, "SiteLocation")
     End Sub
 End Class
 End Namespace
