@@ -51,10 +51,15 @@ Public Class Browser
     ''' <summary>Runs SQL on the site's database.</summary>
     Public Shared Function Query(ByVal sql As String) As DataTable
         Dim table As New DataTable()
-        Using adapter As New SqliteDataAdapter(sql, "Data Source=" & IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "../../../../src/App_Data/security.db"))
+        Using adapter As New SqliteDataAdapter(sql, "Data Source=" & SiteFile("App_Data/security.db"))
             adapter.Fill(table)
         End Using
         Return table
+    End Function
+
+    ''' <summary>The path of a file in the site's web root, src/.</summary>
+    Public Shared Function SiteFile(ByVal name As String) As String
+        Return IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "../../../../src", name)
     End Function
 
 End Class

@@ -10,9 +10,10 @@ Public Class DataLayerTests
     Public Sub CreateDatabase()
         Dim folder As String = Path.Combine(Path.GetTempPath(), "security-tests")
         Directory.CreateDirectory(folder)
-        File.Delete(Path.Combine(folder, "security.db"))
+        Dim database As String = Path.Combine(folder, "security.db")
+        File.Delete(database)
         AppDomain.CurrentDomain.SetData("DataDirectory", folder)
-        Using connection As New SqliteConnection("Data Source=" & Path.Combine(folder, "security.db")), command As New SqliteCommand(File.ReadAllText(Path.Combine(TestContext.CurrentContext.TestDirectory, "../../../../src/schema.sql")), connection)
+        Using connection As New SqliteConnection("Data Source=" & database), command As New SqliteCommand(File.ReadAllText(Browser.SiteFile("schema.sql")), connection)
             connection.Open()
             command.ExecuteNonQuery()
         End Using

@@ -119,7 +119,7 @@ Public Class PageTests
 
     <Test>
     Public Sub PassiveNodeDisablesQueueDeletingAndGridActions()
-        Dim config As String = IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "../../../../src/web.config")
+        Dim config As String = Browser.SiteFile("web.config")
         Dim original As String = IO.File.ReadAllText(config)
         Try
             IO.File.WriteAllText(config, original.Replace("""PassiveNode"" value=""false""", """PassiveNode"" value=""true"""))
