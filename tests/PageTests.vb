@@ -131,10 +131,17 @@ Public Class PageTests
         End Try
     End Sub
 
-    ''' <summary>Opens the page in new sessions until it holds the text, as the site restarts on a changed web.config.</summary>
+    ''' <summary>
+    ''' Opens the page in new sessions until it holds the text, as the site restarts on a changed
+    ''' web.config; a request the restart breaks off counts as one more try.
+    ''' </summary>
     Private Shared Function OpenWhen(ByVal text As String) As String
         For attempt As Integer = 1 To 30
-            Dim html As String = New Browser().Open()
+            Dim html As String = ""
+            Try
+                html = New Browser().Open()
+            Catch restarting As AggregateException
+            End Try
             If html.Contains(text) Then Return html
             Threading.Thread.Sleep(1000)
         Next
