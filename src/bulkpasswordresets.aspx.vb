@@ -16,20 +16,20 @@ Partial Public Class admin_passwords_bulkpasswordresets
         UserAccounts.DataTextField = "DisplayName"
         UserAccounts.DataValueField = "UserID"
 
-        If Not Page.IsPostBack Then
+        Common.QuerySessionStatus(Page.Request.Url.AbsolutePath)
 
-            Common.QuerySessionStatus(Page.Request.Url.AbsolutePath)
+        If SecurityAdmin.QueryIfSecurityAdminRole("PS Password Lists") = False Then
+            ' Passing True ends the response, so nothing below runs for non-admins.
+            Response.Redirect("/error/nonsecurityadmin.aspx", True)
+        End If
+
+        If Not Page.IsPostBack Then
 
             ' Inline CSS Styling
             litHead.Text = System.Environment.NewLine & Common.ReturnCSSStyling()
 
             GridSetting.LoadGridSettings("BulkResets", Session("ScreenResolution"), RadGrid1)
             GridSetting.LoadGridSettings("BulkResetsQueue", Session("ScreenResolution"), RadGrid2)
-
-            If SecurityAdmin.QueryIfSecurityAdminRole("PS Password Lists") = False Then
-                ' Passing True ends the response, so nothing below runs for non-admins.
-                Response.Redirect("/error/nonsecurityadmin.aspx", True)
-            End If
 
             QuerySites()
 

@@ -151,11 +151,15 @@ Public Class PageTests
 
     <Test>
     Public Sub NonAdminIsRedirected()
+        Browser.Query("INSERT INTO ResetTaskQueue (PasswordID, QueuedAt) VALUES (1, '2027-01-01 00:00:00')")
         Browser.Query("DELETE FROM SecurityAdminRoles")
         Try
             Dim browser As New Browser()
             browser.Open()
             Assert.That(browser.Response.Headers.Location.ToString(), [Is].EqualTo("/error/nonsecurityadmin.aspx"))
+            _browser.PostBack("DeleteQueuedRecordsButton")
+            Assert.That(Count("SELECT COUNT(*) FROM ResetTaskQueue"), [Is].EqualTo(1))
+            Assert.That(_browser.Response.Headers.Location.ToString(), [Is].EqualTo("/error/nonsecurityadmin.aspx"))
         Finally
             Browser.Query("INSERT INTO SecurityAdminRoles VALUES ('admin', 'PS Password Lists')")
         End Try
