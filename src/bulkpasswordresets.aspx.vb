@@ -112,15 +112,15 @@ Partial Public Class admin_passwords_bulkpasswordresets
     ''' </summary>
     Protected Sub RadMenu1_ItemClick(sender As Object, e As RadMenuEventArgs)
         'Retrieve the clicked context menu item
-        Dim SecurityBreak As String = e.Item.Value.ToString
-        Dim SecurityBreakArr() As String = SecurityBreak.Split(CChar("¿"))
+        Dim MenuValue As String = e.Item.Value.ToString
+        Dim MenuValueArr() As String = MenuValue.Split(CChar("¿"))
         Dim MenuText As String = e.Item.Text
 
         Select Case MenuText
 
             Case "Delete From Queue"
 
-                ResetTask.DeleteFromQueue(SecurityBreakArr(1))
+                ResetTask.DeleteFromQueue(MenuValueArr(1))
                 RadGrid2.Rebind()
 
         End Select
@@ -135,8 +135,8 @@ Partial Public Class admin_passwords_bulkpasswordresets
     Public Sub QueryResetTasksQueue()
 
         RadGrid2.DataSource = Passwordstate.ResetTask.QueryQueuedResetTasks("")
-        Dim LimitedAccessUser As GridBoundColumn
-        LimitedAccessUser = CType(RadGrid2.Columns.FindByUniqueName("QueuedAt"), GridBoundColumn)
+        Dim QueuedAtColumn As GridBoundColumn
+        QueuedAtColumn = CType(RadGrid2.Columns.FindByUniqueName("QueuedAt"), GridBoundColumn)
 
         ' The user's own culture takes precedence, and the session default is used when it is
         ' empty.
@@ -146,11 +146,11 @@ Partial Public Class admin_passwords_bulkpasswordresets
             ' The pattern joins the short date and long time patterns, e.g. "{0:M/d/yyyy h:mm:ss
             ' tt}" for en-US. The culture is built with user overrides off, so the server
             ' account's regional settings do not affect it.
-            LimitedAccessUser.DataFormatString = "{0:" + dtfi.ShortDatePattern + " " + dtfi.LongTimePattern + "}"
+            QueuedAtColumn.DataFormatString = "{0:" + dtfi.ShortDatePattern + " " + dtfi.LongTimePattern + "}"
         Else
             Dim newCulture As New Globalization.CultureInfo(Session("CultureInfo").ToString(), False)
             Dim dtfi As DateTimeFormatInfo = newCulture.DateTimeFormat
-            LimitedAccessUser.DataFormatString = "{0:" + dtfi.ShortDatePattern + " " + dtfi.LongTimePattern + "}"
+            QueuedAtColumn.DataFormatString = "{0:" + dtfi.ShortDatePattern + " " + dtfi.LongTimePattern + "}"
         End If
 
     End Sub
@@ -320,19 +320,19 @@ Partial Public Class admin_passwords_bulkpasswordresets
         ' This clears the whole queue, not only the rows shown.
         ResetTask.DeleteAllRecordsFromQueue()
 
-        Dim LimitedAccessUser As GridBoundColumn
-        LimitedAccessUser = CType(RadGrid2.Columns.FindByUniqueName("QueuedAt"), GridBoundColumn)
+        Dim QueuedAtColumn As GridBoundColumn
+        QueuedAtColumn = CType(RadGrid2.Columns.FindByUniqueName("QueuedAt"), GridBoundColumn)
 
         ' The QueuedAt format is set again before the rebind so the dates keep the culture's
         ' pattern.
         If Session("UserCultureInfo").ToString <> "" Then
             Dim newCulture As New Globalization.CultureInfo(Session("UserCultureInfo").ToString(), False)
             Dim dtfi As DateTimeFormatInfo = newCulture.DateTimeFormat
-            LimitedAccessUser.DataFormatString = "{0:" + dtfi.ShortDatePattern + " " + dtfi.LongTimePattern + "}"
+            QueuedAtColumn.DataFormatString = "{0:" + dtfi.ShortDatePattern + " " + dtfi.LongTimePattern + "}"
         Else
             Dim newCulture As New Globalization.CultureInfo(Session("CultureInfo").ToString(), False)
             Dim dtfi As DateTimeFormatInfo = newCulture.DateTimeFormat
-            LimitedAccessUser.DataFormatString = "{0:" + dtfi.ShortDatePattern + " " + dtfi.LongTimePattern + "}"
+            QueuedAtColumn.DataFormatString = "{0:" + dtfi.ShortDatePattern + " " + dtfi.LongTimePattern + "}"
         End If
 
         RadGrid2.Rebind()
