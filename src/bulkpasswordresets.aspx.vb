@@ -112,8 +112,8 @@ Partial Public Class admin_passwords_bulkpasswordresets
     ''' </summary>
     Protected Sub RadMenu1_ItemClick(sender As Object, e As RadMenuEventArgs)
         'Retrieve the clicked context menu item
-        Dim MenuValue As String = e.Item.Value.ToString
-        Dim MenuValueArr() As String = MenuValue.Split(CChar("¿"))
+        Dim MenuValue As String = e.Item.Value
+        Dim MenuValueArr() As String = MenuValue.Split("¿"c)
         Dim MenuText As String = e.Item.Text
 
         Select Case MenuText
@@ -157,14 +157,14 @@ Partial Public Class admin_passwords_bulkpasswordresets
 
 
     Private Sub RadGrid1_NeedDataSource(ByVal sender As Object, ByVal e As Telerik.Web.UI.GridNeedDataSourceEventArgs) Handles RadGrid1.NeedDataSource
-        Dim dt As New Data.DataTable
+        Dim dt As Data.DataTable
 
         ' With no user chosen, the query filters by site and reset option only. Otherwise only the
         ' first user entry is used.
-        If UserAccounts.Entries.Count = "0" Then
+        If UserAccounts.Entries.Count = 0 Then
             dt = Passwordstate.Password.QueryPasswords_AdminBulkReset("", "", Sites.SelectedValue, ResetOptions.SelectedValue)
         Else
-            dt = Passwordstate.User.QueryLastAccessedVSUpdated(UserAccounts.Entries(0).Value.ToString, UserOptions.SelectedValue, True, Sites.SelectedValue, ResetOptions.SelectedValue)
+            dt = Passwordstate.User.QueryLastAccessedVSUpdated(UserAccounts.Entries(0).Value, UserOptions.SelectedValue, True, Sites.SelectedValue, ResetOptions.SelectedValue)
         End If
 
         RadGrid1.DataSource = dt
@@ -185,12 +185,12 @@ Partial Public Class admin_passwords_bulkpasswordresets
     End Sub
 
     Private Sub SearchButton_Click(sender As Object, e As EventArgs) Handles SearchButton.Click
-        Dim dt As New Data.DataTable
+        Dim dt As Data.DataTable
 
-        If UserAccounts.Entries.Count = "0" Then
+        If UserAccounts.Entries.Count = 0 Then
             dt = Passwordstate.Password.QueryPasswords_AdminBulkReset("", "", Sites.SelectedValue, ResetOptions.SelectedValue)
         Else
-            dt = Passwordstate.User.QueryLastAccessedVSUpdated(UserAccounts.Entries(0).Value.ToString, UserOptions.SelectedValue, True, Sites.SelectedValue, ResetOptions.SelectedValue)
+            dt = Passwordstate.User.QueryLastAccessedVSUpdated(UserAccounts.Entries(0).Value, UserOptions.SelectedValue, True, Sites.SelectedValue, ResetOptions.SelectedValue)
         End If
 
         RadGrid1.DataSource = dt
@@ -206,10 +206,10 @@ Partial Public Class admin_passwords_bulkpasswordresets
     ''' </summary>
     Protected Sub ExportButton_Click(sender As Object, e As EventArgs) Handles ExportButton.Click
 
-        If UserAccounts.Entries.Count = "0" Then
+        If UserAccounts.Entries.Count = 0 Then
             Passwordstate.Common.CreateCSVfile(False, Passwordstate.Password.QueryPasswords_AdminBulkReset("", "", Sites.SelectedValue, ResetOptions.SelectedValue), "g", "", "", "", "", "", "", "", "", "", "", Response.Output, True, {""})
         Else
-            Passwordstate.Common.CreateCSVfile(False, Passwordstate.User.QueryLastAccessedVSUpdated(UserAccounts.Entries(0).Value.ToString, UserOptions.SelectedValue, True, Sites.SelectedValue, ResetOptions.SelectedValue), "g", "", "", "", "", "", "", "", "", "", "", Response.Output, True, {""})
+            Passwordstate.Common.CreateCSVfile(False, Passwordstate.User.QueryLastAccessedVSUpdated(UserAccounts.Entries(0).Value, UserOptions.SelectedValue, True, Sites.SelectedValue, ResetOptions.SelectedValue), "g", "", "", "", "", "", "", "", "", "", "", Response.Output, True, {""})
         End If
 
     End Sub
@@ -278,7 +278,7 @@ Partial Public Class admin_passwords_bulkpasswordresets
         Dim javascriptString As String = "displayPopupMessage('Grid Settings Successfully Saved.');"
         ' All handlers use the key "runJavaScript", so only one such script is registered per
         ' request.
-        ScriptManager.RegisterStartupScript(Me, Me.GetType(), "runJavaScript", javascriptString.ToString, True)
+        ScriptManager.RegisterStartupScript(Me, Me.GetType(), "runJavaScript", javascriptString, True)
 
     End Sub
 
@@ -302,7 +302,7 @@ Partial Public Class admin_passwords_bulkpasswordresets
         GridActionsComboBox2.SelectedValue = "Grid Layout Actions..."
 
         Dim javascriptString As String = "displayPopupMessage('Grid Settings Successfully Saved.');"
-        ScriptManager.RegisterStartupScript(Me, Me.GetType(), "runJavaScript", javascriptString.ToString, True)
+        ScriptManager.RegisterStartupScript(Me, Me.GetType(), "runJavaScript", javascriptString, True)
 
     End Sub
 
@@ -338,7 +338,7 @@ Partial Public Class admin_passwords_bulkpasswordresets
         RadGrid2.Rebind()
 
         Dim javascriptString As String = "QueueEmptied();"
-        ScriptManager.RegisterStartupScript(Me, Me.GetType(), "runJavaScript", javascriptString.ToString, True)
+        ScriptManager.RegisterStartupScript(Me, Me.GetType(), "runJavaScript", javascriptString, True)
     End Sub
 
     ''' <summary>
@@ -347,12 +347,12 @@ Partial Public Class admin_passwords_bulkpasswordresets
     ''' </summary>
     Private Sub AddSelectedRecordsButton_Click(sender As Object, e As EventArgs) Handles AddSelectedRecordsButton.Click
 
-        If SelectedIDs.Text.ToString <> "" Then
+        If SelectedIDs.Text <> "" Then
 
             'Get the IDs and add to queue
 
-            Dim PasswordIDs As String = SelectedIDs.Text.ToString
-            Dim QueueIDs As String = PasswordIDs.TrimEnd(CType(",", Char))
+            Dim PasswordIDs As String = SelectedIDs.Text
+            Dim QueueIDs As String = PasswordIDs.TrimEnd(","c)
             Dim arrQueueIDs As String() = QueueIDs.Split(",")
 
             For Each PasswordID As String In arrQueueIDs
@@ -379,12 +379,12 @@ Partial Public Class admin_passwords_bulkpasswordresets
     ''' grid's paging or checkbox selection.
     ''' </summary>
     Private Sub AddAllRecordsButton_Click(sender As Object, e As EventArgs) Handles AddAllRecordsButton.Click
-        Dim dt As New Data.DataTable
+        Dim dt As Data.DataTable
 
-        If UserAccounts.Entries.Count = "0" Then
+        If UserAccounts.Entries.Count = 0 Then
             dt = Passwordstate.Password.QueryPasswords_AdminBulkReset("", "", Sites.SelectedValue, ResetOptions.SelectedValue)
         Else
-            dt = Passwordstate.User.QueryLastAccessedVSUpdated(UserAccounts.Entries(0).Value.ToString, UserOptions.SelectedValue, True, Sites.SelectedValue, ResetOptions.SelectedValue)
+            dt = Passwordstate.User.QueryLastAccessedVSUpdated(UserAccounts.Entries(0).Value, UserOptions.SelectedValue, True, Sites.SelectedValue, ResetOptions.SelectedValue)
         End If
 
         For Each dr As Data.DataRow In dt.Rows
